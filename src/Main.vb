@@ -279,7 +279,7 @@ Public Class Main
             Exit Sub
         End If
 
-        If InStr(I(DEPTH.Text), " only") > 0 Then
+        If InStr(Common.I(DEPTH.Text), " only") > 0 Then
             bHazDirectories = False
         End If
 
@@ -346,7 +346,7 @@ Public Class Main
         ' Sizes are entered in KB: "100" becomes 102,400 bytes. Commas were stripped above because
         ' Val stops at the first comma, turning "1,000" into 1.
         fsize_r1 = Val(SIZEMIN.Text) * 1024
-        If I(SIZEMAX.Text) = "all" Then
+        If Common.I(SIZEMAX.Text) = "all" Then
         Else
             fsize_r2 = Val(SIZEMAX.Text) * 1024
         End If
@@ -431,7 +431,7 @@ NEXTFILE1:
 
         For LOOP1 = 0 To UBound(FOLDERS)
             sPrintableDir = Trim(FOLDERS(LOOP1))
-            If InStr(I(sPrintableDir), "recycle.bin") > 0 Then
+            If InStr(Common.I(sPrintableDir), "recycle.bin") > 0 Then
                 Continue For
             End If
 
