@@ -36,6 +36,7 @@ Module Ui
                              Pending.Clear()
                              Failure = Nothing
                              ListsFolder = NewFolder()
+                             If Clock Is Nothing Then Clock = New Windows.Forms.Timer With {.Interval = 20, .Enabled = True}
                              body()
                              If Failure IsNot Nothing Then Throw Failure
                          Catch ex As Exception
@@ -43,7 +44,7 @@ Module Ui
                          End Try
                          done.Set()
                      End Sub)
-            done.Wait()
+            If Not done.Wait(TimeSpan.FromMinutes(2)) Then failure = New TimeoutException("A dialog was left unanswered.")
         End Using
         If failure IsNot Nothing Then Throw New Exception(failure.ToString())
     End Sub
@@ -97,7 +98,6 @@ Module Ui
                          rows = manage.L1.Items.Cast(Of String).ToList()
                          If inspect IsNot Nothing Then inspect(manage)
                      End Sub
-        Answer()
         form.Button3.PerformClick()
         Return rows
     End Function
@@ -109,10 +109,6 @@ Module Ui
         For Each [step] In steps
             Pending.Enqueue([step])
         Next
-        If Clock Is Nothing Then
-            Clock = New Windows.Forms.Timer With {.Interval = 20}
-            Clock.Start()
-        End If
     End Sub
 
     ''' <summary>
@@ -139,16 +135,20 @@ Module Ui
         Dim message = From field In dialog.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                       Where field.Name = "msgbox_text" Select field.GetValue(dialog)
         Seen.Add(dialog.Text & ": " & message.FirstOrDefault())
-        Try
-            If TypeOf dialog Is ManageDupes Then
-                Inspect(dialog)
-            ElseIf Pending.Count > 0 Then
-                Pending.Dequeue()(dialog)
-                Return
-            End If
-        Catch ex As Exception
-            Failure = ex
-        End Try
-        dialog.Close()
+        ' Answered from the dialog's own message loop, outside this tick, so that the dialogs the
+        ' answer opens get their ticks too.
+        dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                 Try
+                                                     If TypeOf dialog Is ManageDupes Then
+                                                         Inspect(dialog)
+                                                     ElseIf Pending.Count > 0 Then
+                                                         Pending.Dequeue()(dialog)
+                                                         Return
+                                                     End If
+                                                 Catch ex As Exception
+                                                     Failure = ex
+                                                 End Try
+                                                 dialog.Close()
+                                             End Sub))
     End Sub
 End Module
