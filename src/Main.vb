@@ -329,10 +329,8 @@ Public Class Main
         Dim sIGNORED As String = LCase(IGNORED_STRING)
 
 
-        ' A filter runs only when the joined text is longer than one character, so a list holding
-        ' only a one-character word is not applied.
-        If Len(sREQUIRED) > 1 Then bNeedsParsing1 = True
-        If Len(sIGNORED) > 1 Then bNeedsParsing2 = True
+        If Len(sREQUIRED) > 0 Then bNeedsParsing1 = True
+        If Len(sIGNORED) > 0 Then bNeedsParsing2 = True
 
         Dim REQUIREDWORDS() As String = Split(sREQUIRED, "<&#")
 

@@ -130,6 +130,19 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub FindDuplicatesAppliesOneCharacterRequiredAndIgnoredWords()
+        Ui.Run(Sub()
+                   Dim folder As String = Ui.MakeFiles("h.txt=pair-hid1", "h2.txt=pair-hid1", "m.dat=pair-dat1", "M2.dat=pair-dat1")
+                   Dim form = Ui.Start()
+                   form.R.Items.Add("m")
+                   Assert.Equal("M2.dat m.dat", Names(Ui.Search(form, folder)))
+                   form.R.Items.Clear()
+                   form.R2.Items.Add("h")
+                   Assert.Equal("M2.dat m.dat", Names(Ui.Search(form, folder)))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrialStopsSizeMatchingAtSixFiles()
         Ui.Run(Sub()
                    Dim folder As String = Ui.MakeFiles(Enumerable.Range(1, 7).Select(Function(n) "f" & n & ".txt=123456789").ToArray())
