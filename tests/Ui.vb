@@ -3,6 +3,9 @@ Imports System.IO
 Imports System.Threading
 Imports Find_Duplicate_Files
 
+' One UI thread serves all tests, one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Drives the program as a user does: every test runs on one UI thread, as the program runs its
 ''' forms, and a timer answers the modal dialogs that a click opens.
