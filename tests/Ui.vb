@@ -18,7 +18,7 @@ Module Ui
     Private WithEvents Clock As Windows.Forms.Timer
     Private ListsFolder As String
     Private Inspect As Action(Of ManageDupes)
-    Private Failure As Exception
+    Private AnswerFailure As Exception
 
     Public Sub Run(ByVal body As Action)
         Static worker As Thread
@@ -32,23 +32,22 @@ Module Ui
             worker.Start()
         End If
         Dim failure As Exception = Nothing
-        Using done As New ManualResetEventSlim()
-            Work.Add(Sub()
-                         Try
-                             Seen.Clear()
-                             Pending.Clear()
-                             Failure = Nothing
-                             ListsFolder = NewFolder()
-                             If Clock Is Nothing Then Clock = New Windows.Forms.Timer With {.Interval = 20, .Enabled = True}
-                             body()
-                             If Failure IsNot Nothing Then Throw Failure
-                         Catch ex As Exception
-                             failure = ex
-                         End Try
-                         done.Set()
-                     End Sub)
-            If Not done.Wait(TimeSpan.FromMinutes(2)) Then failure = New TimeoutException("A dialog was left unanswered.")
-        End Using
+        Dim done As New ManualResetEventSlim()
+        Work.Add(Sub()
+                     Try
+                         Seen.Clear()
+                         Pending.Clear()
+                         AnswerFailure = Nothing
+                         ListsFolder = NewFolder()
+                         If Clock Is Nothing Then Clock = New Windows.Forms.Timer With {.Interval = 20, .Enabled = True}
+                         body()
+                         If AnswerFailure IsNot Nothing Then Throw AnswerFailure
+                     Catch ex As Exception
+                         failure = ex
+                     End Try
+                     done.Set()
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then failure = New TimeoutException("A dialog was left unanswered.")
         If failure IsNot Nothing Then Throw New Exception(failure.ToString())
     End Sub
 
@@ -149,7 +148,7 @@ Module Ui
                                                          Return
                                                      End If
                                                  Catch ex As Exception
-                                                     Failure = ex
+                                                     AnswerFailure = ex
                                                  End Try
                                                  dialog.Close()
                                              End Sub))
