@@ -88,7 +88,7 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Starts a search of the folder with the size range 0 KB to All; returns the rows of Manage
+    ''' Starts a search of the folder, the default size range widened to 0 KB - All; returns the rows of Manage
     ''' Duplicate Files, after running inspect on that dialog, or Nothing when it did not open.
     ''' </summary>
     Public Function Search(ByVal form As Main, ByVal folder As String, Optional ByVal inspect As Action(Of ManageDupes) = Nothing) As List(Of String)
@@ -134,9 +134,8 @@ Module Ui
         Handled.RemoveWhere(Function(f) Not f.Visible)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If dialog Is Nothing OrElse Not Handled.Add(dialog) Then Return
-        Dim message = From field In dialog.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                      Where field.Name = "msgbox_text" Select field.GetValue(dialog)
-        Seen.Add(dialog.Text & ": " & message.FirstOrDefault())
+        Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Seen.Add(dialog.Text & ": " & message?.GetValue(dialog))
         ' Answered from the dialog's own message loop, outside this tick, so that the dialogs the
         ' answer opens get their ticks too.
         dialog.BeginInvoke(New MethodInvoker(Sub()
