@@ -63,9 +63,10 @@ Module Ui
     Public Function MakeFiles(ByVal ParamArray files() As String) As String
         Dim folder As String = NewFolder()
         For Each spec In files
-            Dim file As String = Path.Combine(folder, Split(spec, "=")(0))
+            Dim parts() As String = spec.Split({"="c}, 2)
+            Dim file As String = Path.Combine(folder, parts(0))
             Directory.CreateDirectory(Path.GetDirectoryName(file))
-            IO.File.WriteAllText(file, Split(spec, "=")(1))
+            IO.File.WriteAllText(file, parts(1))
         Next
         Return folder
     End Function
