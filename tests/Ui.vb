@@ -127,14 +127,15 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Takes the newest visible dialog once: records its caption and message, then gives it the
-    ''' next answer (Manage Duplicate Files: the search's inspection); with none left it closes
-    ''' it, so that no test hangs. A failure is kept for Run, as the search ignores errors.
+    ''' Takes the newest visible dialog once each time it is shown: records its caption and message,
+    ''' then gives it the next answer (Manage Duplicate Files: the search's inspection); with none
+    ''' left it closes it, so that no test hangs. A failure is kept for Run, as the search ignores errors.
     ''' </summary>
     Private Sub Clock_Tick(sender As Object, e As EventArgs) Handles Clock.Tick
-        Handled.RemoveWhere(Function(f) Not f.Visible)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
         If dialog Is Nothing OrElse Not Handled.Add(dialog) Then Return
+        ' Released the moment it hides, so that the same form shown again at once is taken again.
+        AddHandler dialog.VisibleChanged, AddressOf Dialog_VisibleChanged
         Dim message = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Seen.Add(dialog.Text & ": " & message?.GetValue(dialog))
         ' Answered from the dialog's own message loop, outside this tick, so that the dialogs the
@@ -152,5 +153,12 @@ Module Ui
                                                  End Try
                                                  dialog.Close()
                                              End Sub))
+    End Sub
+
+    Private Sub Dialog_VisibleChanged(sender As Object, e As EventArgs)
+        Dim dialog As Form = sender
+        If dialog.Visible Then Return
+        RemoveHandler dialog.VisibleChanged, AddressOf Dialog_VisibleChanged
+        Handled.Remove(dialog)
     End Sub
 End Module
