@@ -600,8 +600,9 @@ GETOUT:
 
                 ' The first file with a checksum is only recorded; each later file with the same
                 ' value counts as confirmed. Three identical files give CONFIRMED_DUPES = 2 and
-                ' add the checksum twice to DUPLICATE_HASHES_ONLY.
-                If InStr(sALREADYCALCED, ":" + sCrc32) > 0 Then
+                ' add the checksum twice to DUPLICATE_HASHES_ONLY. The empty checksum of an
+                ' unreadable file confirms nothing.
+                If sCrc32 <> "" AndAlso InStr(sALREADYCALCED + ":", ":" + sCrc32 + ":") > 0 Then
                     DUPLICATE_HASHES_ONLY = DUPLICATE_HASHES_ONLY + ":" + sCrc32
                     CONFIRMED_DUPES = CONFIRMED_DUPES + 1
                 Else

@@ -57,9 +57,9 @@ Public Class ManageDupes
                 ' three fields are separated by doubled tabs. The selection handler reads those
                 ' fields. L1 is sorted, so rows with the same hash sit together.
                 j = hh & vbTab & AutoFormatSize(Val(fs)) & vbTab & vbTab & fn & vbTab & vbTab & f
-                ' A row is shown only if its hash appears in DUPLICATE_HASHES_ONLY with a leading
-                ' ":".
-                If InStr(DUPLICATE_HASHES_ONLY, ":" & hh) > 0 Then
+                ' A row is shown only if its hash appears whole in DUPLICATE_HASHES_ONLY, between
+                ' ":"s.
+                If InStr(DUPLICATE_HASHES_ONLY & ":", ":" & hh & ":") > 0 Then
                     L1.Items.Add(j)
                 End If
             End If

@@ -99,6 +99,21 @@ Public Class MainTests
     End Sub
 
     ''' <summary>
+    ''' A checksum that starts a longer one, and files that cannot be read, confirm nothing.
+    ''' </summary>
+    <Fact>
+    Public Sub FindDuplicatesConfirmsOnlyWholeReadableChecksums()
+        Ui.Run(Sub()
+                   ' CRC-32 401E0EEC, 401E0EEC and 0401E0EE, which Hex gives as 401E0EE.
+                   Dim folder As String = Ui.MakeFiles("x.txt=dupe-1837127", "x2.txt=dupe-1837127", "y.txt=dupe-0000009", "l.txt=locked", "l2.txt=locked")
+                   Using l As New FileStream(Path.Combine(folder, "l.txt"), FileMode.Open, FileAccess.Read, FileShare.None),
+                         l2 As New FileStream(Path.Combine(folder, "l2.txt"), FileMode.Open, FileAccess.Read, FileShare.None)
+                       Assert.Equal("x.txt x2.txt", Names(Ui.Search(Ui.Start(), folder)))
+                   End Using
+               End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Searches a folder that holds a kept pair and the given files, first as the form stands, then
     ''' after the change, which must leave only the kept pair. Fewer than six files match in size.
     ''' </summary>
