@@ -441,6 +441,8 @@ NEXTFILE1:
 
                 di = New DirectoryInfo(sPrintableDir)
 
+                ' A folder that cannot be read leaves this empty list, not the previous folder's files.
+                diar = New FileInfo() {}
                 diar = di.GetFiles(sExt)
 
                 For Each fi In diar

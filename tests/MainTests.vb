@@ -95,6 +95,12 @@ Public Class MainTests
 
                    Assert.Null(Ui.Search(form, Ui.MakeFiles("a.txt=12345", "b.txt=123456")))
                    Assert.StartsWith("Notice: No duplicates were found", Ui.Seen.Last())
+
+                   ' A subfolder that cannot be read, here one gone once the first file is listed, adds no file twice.
+                   Dim folder As String = Ui.MakeFiles("a/f.txt=12345", "a/b/g.txt=123456")
+                   AddHandler form.lDupes.TextChanged, Sub() If form.lDupes.Text = "... / 1" Then Directory.Delete(Path.Combine(folder, "a", "b"), True)
+                   Assert.Null(Ui.Search(form, folder))
+                   Assert.Equal(1, form.TOTAL_FILES_PROCESSED)
                End Sub)
     End Sub
 
