@@ -17,12 +17,12 @@ Public Class ManageDupes
 
         i = 0
         ' AndAlso skips the increment when the size is under 1024, so the index only advances when
-        ' a division follows.
+        ' a division follows; from 1024 GB up it passes GB once with no division, so GB is the cap.
         While bytelength >= 1024 AndAlso _
             Threading.Interlocked.Increment(i) < ByteMagnitudes.Length
             bytelength /= 1024
         End While
-        result = String.Format("{0:0.##} {1}", bytelength, ByteMagnitudes(i))
+        result = String.Format("{0:0.##} {1}", bytelength, ByteMagnitudes(Math.Min(i, ByteMagnitudes.Length - 1)))
         AutoFormatSize = result
     End Function
 

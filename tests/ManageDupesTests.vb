@@ -21,6 +21,7 @@ Public Class ManageDupesTests
                                             File.Delete(f("d.txt"))
                                             manage.Button4.PerformClick()
                                             refreshed = manage.L1.Items.Cast(Of String).ToList()
+                                            Assert.Equal("1024 GB", manage.AutoFormatSize(1024.0 ^ 4))
                                         End Sub)
                    Assert.Equal({Row("94C90BB9", "1.5 KB", f("c.txt")), Row("94C90BB9", "1.5 KB", f("d.txt")),
                                  Row("D4A1185", "11 B", f("a.txt")), Row("D4A1185", "11 B", f("b/a.txt"))}, rows)
