@@ -268,9 +268,9 @@ Public Class Main
 
         sBase = tBASE.Text
         ' A trailing separator is appended; the following replace handles paths that already ended
-        ' in one.
+        ' in one. It starts after the first character, so a network path keeps its leading "\\".
         sBase = sBase + "\"
-        sBase = ReplaceAnyCase(sBase, "\\", "\")
+        sBase = Mid(sBase, 1, 1) + ReplaceAnyCase(Mid(sBase, 2), "\\", "\")
 
         If Directory.Exists(sBase) Then bCanContinue = True
 
@@ -437,7 +437,7 @@ NEXTFILE1:
 
             If sPrintableDir <> "" Then
                 sPrintableDir = sPrintableDir + "\"
-                sPrintableDir = ReplaceAnyCase(sPrintableDir, "\\", "\")
+                sPrintableDir = Mid(sPrintableDir, 1, 1) + ReplaceAnyCase(Mid(sPrintableDir, 2), "\\", "\")
 
                 di = New DirectoryInfo(sPrintableDir)
 
