@@ -724,8 +724,9 @@ DONE:
     ''' exception, such as a locked or vanished file, yields an empty string instead of a checksum.
     ''' </summary>
     Function GetCRC32(ByVal sFileName As String) As String
+        Dim FS As FileStream = Nothing
         Try
-            Dim FS As FileStream = New FileStream(sFileName, FileMode.Open, FileAccess.Read, FileShare.Read, 8192)
+            FS = New FileStream(sFileName, FileMode.Open, FileAccess.Read, FileShare.Read, 8192)
             ' &HFFFFFFFF is -1 as an Integer, so every bit starts set; the Not at the end inverts
             ' the register again.
             Dim CRC32Result As Integer = &HFFFFFFFF
@@ -768,6 +769,7 @@ DONE:
             ' "ABCD".
             Return Hex(Not (CRC32Result))
         Catch ex As Exception
+            If FS IsNot Nothing Then FS.Dispose()
             Return ""
         End Try
     End Function

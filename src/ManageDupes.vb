@@ -152,7 +152,7 @@ cr:
     Public Sub OpenDir()
         On Error Resume Next
         Dim d As String = Trim(lPath.Text)
-        d = ReplaceAnyCase(d, Filename_Only(d), "")
+        d = Mid(d, 1, Len(d) - Len(Filename_Only(d)))
 
         If System.IO.Directory.Exists(d) Then
             System.Diagnostics.Process.Start(d)
