@@ -39,15 +39,15 @@ Public Class Main
 
         tBASE.Text = RegLoad("basedir", "C:\my files\")
 
-        LoadReplacements1()
-        LoadReplacements2()
+        LoadRequiredWords()
+        LoadIgnoredWords()
     End Sub
 
     Private Sub lblURL_Click(sender As System.Object, e As System.EventArgs) Handles lblURL.Click
         OPEN_ORDERING_URL()
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
+    Private Sub ORDERBUTTON_Click(sender As System.Object, e As System.EventArgs) Handles ORDERBUTTON.Click
         OPEN_ORDERING_URL()
     End Sub
 
@@ -104,7 +104,7 @@ Public Class Main
 
         R.Items.Add(sInput)
 
-        SaveReplacements1()
+        SaveRequiredWords()
     End Sub
 
     Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
@@ -115,18 +115,18 @@ Public Class Main
 
         R2.Items.Add(sInput)
 
-        SaveReplacements2()
+        SaveIgnoredWords()
     End Sub
 
-    Private Sub Button1_Click_2(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        DeleteSelected2()
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        DeleteSelectedRequiredWord()
     End Sub
 
     Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
-        DeleteSelected3()
+        DeleteSelectedIgnoredWord()
     End Sub
 
-    Public Sub DeleteSelected2()
+    Public Sub DeleteSelectedRequiredWord()
         On Error Resume Next
 
         Dim sItem As String = Trim(Get_Part(R.Text, "<>", 1))
@@ -137,27 +137,27 @@ Public Class Main
         End If
 
         ' Saved even when the user answers No, so the file always mirrors the list.
-        SaveReplacements1()
+        SaveRequiredWords()
     End Sub
 
-    Public Sub DeleteSelected3()
+    Public Sub DeleteSelectedIgnoredWord()
         On Error Resume Next
 
-        Dim r As String = Trim(Get_Part(R2.Text, "<>", 1))
-        If r = "" Then Exit Sub
+        Dim sItem As String = Trim(Get_Part(R2.Text, "<>", 1))
+        If sItem = "" Then Exit Sub
 
-        If MsgBox("Would you like to remove this item?" + vbCrLf + vbCrLf + r, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Remove") = MsgBoxResult.Yes Then
+        If MsgBox("Would you like to remove this item?" + vbCrLf + vbCrLf + sItem, MsgBoxStyle.Information Or MsgBoxStyle.YesNo, "Remove") = MsgBoxResult.Yes Then
             R2.Items.RemoveAt(R2.SelectedIndex)
         End If
 
-        SaveReplacements2()
+        SaveIgnoredWords()
     End Sub
 
     ''' <summary>
     ''' Items are written with "&lt;&lt;&lt;###&gt;&gt;&gt;" after each one; an empty list writes an
     ''' empty file.
     ''' </summary>
-    Public Sub SaveReplacements1()
+    Public Sub SaveRequiredWords()
         On Error Resume Next
 
         Dim s As String = ""
@@ -170,7 +170,7 @@ Public Class Main
         SaveTextToFile(s, chkFile1, "", False, False)
     End Sub
 
-    Public Sub LoadReplacements1()
+    Public Sub LoadRequiredWords()
         On Error Resume Next
 
         If Not File.Exists(chkFile1) Then Exit Sub
@@ -187,7 +187,7 @@ Public Class Main
         Next
     End Sub
 
-    Public Sub SaveReplacements2()
+    Public Sub SaveIgnoredWords()
         On Error Resume Next
 
         Dim s As String = ""
@@ -200,7 +200,7 @@ Public Class Main
         SaveTextToFile(s, chkFile2, "", False, False)
     End Sub
 
-    Public Sub LoadReplacements2()
+    Public Sub LoadIgnoredWords()
         On Error Resume Next
         If Not File.Exists(chkFile2) Then Exit Sub
         Dim sData As String = GetFileContents(chkFile2, "")
@@ -246,11 +246,11 @@ Public Class Main
     End Function
 
     Private Sub R_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles R.KeyDown
-        If e.KeyCode = Keys.Delete Then DeleteSelected2()
+        If e.KeyCode = Keys.Delete Then DeleteSelectedRequiredWord()
     End Sub
 
     Private Sub R2_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles R2.KeyDown
-        If e.KeyCode = Keys.Delete Then DeleteSelected3()
+        If e.KeyCode = Keys.Delete Then DeleteSelectedIgnoredWord()
     End Sub
 
 
