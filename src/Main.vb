@@ -264,7 +264,6 @@ Public Class Main
         Dim bCanContinue As Boolean = False
         Dim bHazDirectories As Boolean = True
         Dim sExt As String = ""
-        Dim sFileSizeNameHash As String = ""
 
         sBase = tBASE.Text
         ' A trailing separator is appended; the following replace handles paths that already ended
@@ -306,31 +305,30 @@ Public Class Main
 
         Dim di As DirectoryInfo
         Dim fi As FileInfo
-        Dim dra As String = ""
-        Dim folder As String
+        Dim sPath As String = ""
 
-        Dim fsize_r1 As Double
-        Dim fsize_r2 As Double
-        Dim fsize_r3 As Double
+        Dim fsize_min As Double
+        Dim fsize_max As Double
+        Dim fsize_hashlimit As Double
 
-        Dim str_Timestamp As String
+        Dim sPaddedSize As String
         Dim sLine As String
         Dim FOLDERS() As String
 
-        Dim bNeedsParsing1 As Boolean = False
-        Dim bNeedsParsing2 As Boolean = False
+        Dim bHasRequiredWords As Boolean = False
+        Dim bHasIgnoredWords As Boolean = False
         Dim sCrc32 As String
         Dim LOOP1 As Integer
 
-        Dim sREQUIREDKEYS As String = ""
+        Dim sWord As String = ""
         Dim IGNOREDWORDS() As String
 
         Dim sREQUIRED As String = LCase(REQUIRED_STRING)
         Dim sIGNORED As String = LCase(IGNORED_STRING)
 
 
-        If Len(sREQUIRED) > 0 Then bNeedsParsing1 = True
-        If Len(sIGNORED) > 0 Then bNeedsParsing2 = True
+        If Len(sREQUIRED) > 0 Then bHasRequiredWords = True
+        If Len(sIGNORED) > 0 Then bHasIgnoredWords = True
 
         Dim REQUIREDWORDS() As String = Split(sREQUIRED, "<&#")
 
@@ -339,29 +337,24 @@ Public Class Main
         SIZEMAX.Text = ReplaceAnyCase(SIZEMAX.Text, ",", "")
         SIZEMIN.Text = ReplaceAnyCase(SIZEMIN.Text, ",", "")
 
-        fsize_r1 = 0
-        fsize_r2 = 1000000000000000000
+        fsize_min = 0
+        fsize_max = 1000000000000000000
         ' Sizes are entered in KB: "100" becomes 102,400 bytes. Commas were stripped above because
         ' Val stops at the first comma, turning "1,000" into 1.
-        fsize_r1 = Val(SIZEMIN.Text) * 1024
+        fsize_min = Val(SIZEMIN.Text) * 1024
         If Common.I(SIZEMAX.Text) = "all" Then
         Else
-            fsize_r2 = Val(SIZEMAX.Text) * 1024
+            fsize_max = Val(SIZEMAX.Text) * 1024
         End If
         ' "All", or a value that parses to 0, leaves the upper bound at 10^18 bytes, which no file
         ' reaches.
-        If fsize_r2 = 0 Then fsize_r2 = 1000000000000000000
+        If fsize_max = 0 Then fsize_max = 1000000000000000000
         ' A floor of 2 bytes always excludes empty and one-byte files, even when the minimum is
         ' set to 0.
-        If fsize_r1 < 2 Then fsize_r1 = 2
+        If fsize_min < 2 Then fsize_min = 2
 
         FLIST = New ListBox
         FLIST.Sorted = True
-
-        folder = ""
-
-        di = New DirectoryInfo(Application.StartupPath)
-        Dim diar1 As FileInfo() = di.GetFiles(sExt)
 
         Say("Searching: " + Dir())
 
@@ -370,8 +363,8 @@ Public Class Main
         Dim diar As FileInfo() = di.GetFiles(sExt)
 
         For Each fi In diar
-            If fi.Length > fsize_r2 Then Continue For
-            If fi.Length < fsize_r1 Then Continue For
+            If fi.Length > fsize_max Then Continue For
+            If fi.Length < fsize_min Then Continue For
             If Not IsPrintableFile(fi) Then Continue For
 
             If IS_CANCELED Then
@@ -382,20 +375,20 @@ Public Class Main
             ' Every required word must occur in the file name; any ignored word excludes it. Both
             ' sides are lower-cased, so matching ignores case. Only the file name is tested, not
             ' its folder.
-            If bNeedsParsing1 Then
+            If bHasRequiredWords Then
                 For iWord As Integer = 0 To UBound(REQUIREDWORDS)
-                    sREQUIREDKEYS = Trim(REQUIREDWORDS(iWord))
-                    If sREQUIREDKEYS <> "" Then
-                        If InStr(LCase(fi.Name), sREQUIREDKEYS) = 0 Then GoTo NEXTFILE1
+                    sWord = Trim(REQUIREDWORDS(iWord))
+                    If sWord <> "" Then
+                        If InStr(LCase(fi.Name), sWord) = 0 Then GoTo NEXTFILE1
                     End If
                 Next
             End If
 
-            If bNeedsParsing2 Then
+            If bHasIgnoredWords Then
                 For iWord As Integer = 0 To UBound(IGNOREDWORDS)
-                    sREQUIREDKEYS = Trim(IGNOREDWORDS(iWord))
-                    If sREQUIREDKEYS <> "" Then
-                        If InStr(LCase(fi.Name), sREQUIREDKEYS) > 0 Then GoTo NEXTFILE1
+                    sWord = Trim(IGNOREDWORDS(iWord))
+                    If sWord <> "" Then
+                        If InStr(LCase(fi.Name), sWord) > 0 Then GoTo NEXTFILE1
                     End If
                 Next
             End If
@@ -406,12 +399,11 @@ Public Class Main
             ' orders them by number and puts equal sizes next to each other. With a width of 6,
             ' 512 becomes "000512" and sorts before "001024"; unpadded, "512" would sort after
             ' "1024".
-            str_Timestamp = fi.Length.ToString().PadLeft(MAXBYTECHARS, "0"c)
+            sPaddedSize = fi.Length.ToString().PadLeft(MAXBYTECHARS, "0"c)
 
-            sFileSizeNameHash = str_Timestamp
             ' Entry format is "<padded size>*<full path>". Windows file names cannot contain '*',
             ' so the path is always the second '*'-separated part.
-            FLIST.Items.Add(sFileSizeNameHash + "*" + fi.FullName)
+            FLIST.Items.Add(sPaddedSize + "*" + fi.FullName)
 NEXTFILE1:
         Next
 
@@ -446,8 +438,8 @@ NEXTFILE1:
                 diar = di.GetFiles(sExt)
 
                 For Each fi In diar
-                    If fi.Length > fsize_r2 Then Continue For
-                    If fi.Length < fsize_r1 Then Continue For
+                    If fi.Length > fsize_max Then Continue For
+                    If fi.Length < fsize_min Then Continue For
                     If Not IsPrintableFile(fi) Then Continue For
 
                     If IS_CANCELED Then
@@ -455,29 +447,28 @@ NEXTFILE1:
                         GoTo DONE
                     End If
 
-                    If bNeedsParsing1 Then
+                    If bHasRequiredWords Then
                         For iWord As Integer = 0 To UBound(REQUIREDWORDS)
-                            sREQUIREDKEYS = Trim(REQUIREDWORDS(iWord))
-                            If sREQUIREDKEYS <> "" Then
-                                If InStr(LCase(fi.Name), sREQUIREDKEYS) = 0 Then GoTo NEXTFILE2
+                            sWord = Trim(REQUIREDWORDS(iWord))
+                            If sWord <> "" Then
+                                If InStr(LCase(fi.Name), sWord) = 0 Then GoTo NEXTFILE2
                             End If
                         Next
                     End If
 
-                    If bNeedsParsing2 Then
+                    If bHasIgnoredWords Then
                         For iWord As Integer = 0 To UBound(IGNOREDWORDS)
-                            sREQUIREDKEYS = Trim(IGNOREDWORDS(iWord))
-                            If sREQUIREDKEYS <> "" Then
-                                If InStr(LCase(fi.Name), sREQUIREDKEYS) > 0 Then GoTo NEXTFILE2
+                            sWord = Trim(IGNOREDWORDS(iWord))
+                            If sWord <> "" Then
+                                If InStr(LCase(fi.Name), sWord) > 0 Then GoTo NEXTFILE2
                             End If
                         Next
                     End If
                     TOTAL_FILES_PROCESSED = TOTAL_FILES_PROCESSED + 1
 
-                    str_Timestamp = fi.Length.ToString().PadLeft(MAXBYTECHARS, "0"c)
+                    sPaddedSize = fi.Length.ToString().PadLeft(MAXBYTECHARS, "0"c)
 
-                    sFileSizeNameHash = str_Timestamp
-                    FLIST.Items.Add(sFileSizeNameHash + "*" + fi.FullName)
+                    FLIST.Items.Add(sPaddedSize + "*" + fi.FullName)
 
                     lDupes.Text = "... / " + CStr(TOTAL_FILES_PROCESSED)
                     Application.DoEvents()
@@ -499,11 +490,10 @@ SKIPPARSING1:
 
         If FLIST.Items.Count = 0 Then GoTo SKIPPARSING2
 
-        Dim vLastString As String = ""
-        Dim vThisString As String = ""
-        Dim sProspect As String = ""
+        Dim sNextSize As String = ""
+        Dim sNextLine As String = ""
+        Dim sRunSize As String = ""
 
-        jj = 0
         For jj = 0 To FLIST.Items.Count - 1
             sLine = FLIST.Items(jj).ToString
             If InStr(sLine, "*") > 0 Then
@@ -514,17 +504,17 @@ SKIPPARSING1:
                 While True
                     If jj = FLIST.Items.Count - 1 Then GoTo GETOUT
 
-                    sProspect = Mid(sLine, 1, MAXBYTECHARS)
+                    sRunSize = Mid(sLine, 1, MAXBYTECHARS)
 
-                    vThisString = FLIST.Items(jj + 1).ToString
+                    sNextLine = FLIST.Items(jj + 1).ToString
 
-                    vLastString = Mid(vThisString, 1, MAXBYTECHARS)
+                    sNextSize = Mid(sNextLine, 1, MAXBYTECHARS)
 
-                    If (sProspect = vLastString) Then
+                    If (sRunSize = sNextSize) Then
                         ' Within a run of three or more the first entry is offered again on every
                         ' match; AddDupeFileSizeList drops the repeats.
                         AddDupeFileSizeList(sLine)
-                        AddDupeFileSizeList(vThisString)
+                        AddDupeFileSizeList(sNextLine)
 
                         jj = jj + 1
 
@@ -575,30 +565,26 @@ GETOUT:
         DUPLICATE_HASHES_ONLY = ""
 
         Dim ls As String = ""
-        Dim fname As String = ""
         Dim i As Integer = 0
-        Dim ls2 As String = ""
 
         ' 2^30 bytes = 1,073,741,824. Larger files are not read and all carry the same
         ' "UNVERIFIED" marker, so the comparison below treats them as equal to each other.
-        fsize_r3 = (2 ^ 30)
+        fsize_hashlimit = (2 ^ 30)
 
         For i = 0 To DLIST.Items.Count - 1
             ls = DLIST.Items(i).ToString
             If InStr(ls, "*") > 0 Then
                 sCrc32 = ""
-                ls2 = ""
-                dra = Get_Part(ls, "*", 2)
+                sPath = Get_Part(ls, "*", 2)
 
-                If FileLen(dra) > fsize_r3 Then
+                If FileLen(sPath) > fsize_hashlimit Then
                     sCrc32 = "UNVERIFIED"
                 Else
-                    sCrc32 = GetCRC32(dra)
+                    sCrc32 = GetCRC32(sPath)
                 End If
 
-                Say("Calculating hash [" + CStr(i + 1) + " / " + CStr(DLIST.Items.Count) + "]    " + Filename_Only(dra))
-                ls2 = ls + "*" + sCrc32
-                DLIST.Items(i) = ls2
+                Say("Calculating hash [" + CStr(i + 1) + " / " + CStr(DLIST.Items.Count) + "]    " + Filename_Only(sPath))
+                DLIST.Items(i) = ls + "*" + sCrc32
 
                 ' The first file with a checksum is only recorded; each later file with the same
                 ' value counts as confirmed. Three identical files give CONFIRMED_DUPES = 2 and
@@ -779,8 +765,8 @@ DONE:
     ''' Hidden files are skipped unless "Search Hidden Files" is checked; other attributes are not
     ''' tested.
     ''' </summary>
-    Function IsPrintableFile(ByVal dra As FileInfo) As Boolean
-        Dim attributes As FileAttributes = dra.Attributes
+    Function IsPrintableFile(ByVal fi As FileInfo) As Boolean
+        Dim attributes As FileAttributes = fi.Attributes
         If chkHidden.Checked Then
         Else
             If (attributes And FileAttributes.Hidden) > 0 Then Return False
