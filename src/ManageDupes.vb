@@ -35,35 +35,34 @@ Public Class ManageDupes
         L1.Items.Clear()
         Call Deselect()
         Dim iii As Integer = 0
-        Dim i As String = ""
-        Dim j As String = ""
+        Dim entry As String = ""
+        Dim row As String = ""
         Dim fs As String = ""
         Dim f As String = ""
         Dim fn As String = ""
-        Dim hh As String = ""
-        Dim sf As String = "sgdgd"
+        Dim hash As String = ""
 
         ' Each DLIST entry splits on "*" into size, path and hash. Entries without "*", or whose
         ' file no longer exists, are skipped.
         For iii = 0 To DLIST.Items.Count - 1
-            i = DLIST.Items(iii).ToString
-            If InStr(i, "*") > 0 Then
-                fs = Get_Part(i, "*", 1)
-                f = Get_Part(i, "*", 2)
-                hh = Get_Part(i, "*", 3)
-                If System.IO.File.Exists(f) = False Then GoTo cr
+            entry = DLIST.Items(iii).ToString
+            If InStr(entry, "*") > 0 Then
+                fs = Get_Part(entry, "*", 1)
+                f = Get_Part(entry, "*", 2)
+                hash = Get_Part(entry, "*", 3)
+                If System.IO.File.Exists(f) = False Then GoTo NextEntry
                 fn = Filename_Only(f)
                 ' Fields 1, 2 and 6 of this row hold the hash, size and path, because the last
                 ' three fields are separated by doubled tabs. The selection handler reads those
                 ' fields. L1 is sorted, so rows with the same hash sit together.
-                j = hh & vbTab & AutoFormatSize(Val(fs)) & vbTab & vbTab & fn & vbTab & vbTab & f
+                row = hash & vbTab & AutoFormatSize(Val(fs)) & vbTab & vbTab & fn & vbTab & vbTab & f
                 ' A row is shown only if its hash appears whole in DUPLICATE_HASHES_ONLY, between
                 ' ":"s.
-                If InStr(DUPLICATE_HASHES_ONLY & ":", ":" & hh & ":") > 0 Then
-                    L1.Items.Add(j)
+                If InStr(DUPLICATE_HASHES_ONLY & ":", ":" & hash & ":") > 0 Then
+                    L1.Items.Add(row)
                 End If
             End If
-cr:
+NextEntry:
         Next iii
         LCOUNT1.Text = L1.Items.Count
     End Sub
@@ -73,7 +72,6 @@ cr:
             Exit Sub
         End If
         Dim inFile As String
-        Dim inFileShort As String
         Dim result As Boolean
         Dim ext As String = "csv"
         If InStr(I(OUTPUTFORMAT.Text), ".csv") <> 0 Then ext = "csv"
@@ -91,7 +89,6 @@ cr:
         If result = False Then Exit Sub
 
         inFile = SaveFileDialog1.FileName
-        inFileShort = Filename_Only(inFile)
         ' Rows are written one call at a time, so any existing file is removed first, and export
         ' stops if it remains.
         KillAFile(inFile)
@@ -133,16 +130,15 @@ cr:
         lPath.Text = path
         lFileSize.Text = fs
         Dim lookfor As String = Trim(Get_Part(s, vbTab, 1))
-        Dim fn As String = ""
+        Dim hash As String = ""
         Dim idx As Integer
         Dim total As Integer = 0
         ' Counts the listed rows with the same hash; all but one are reported as deletable.
         For idx = 0 To L1.Items.Count - 1
-            fn = Trim(Get_Part(L1.Items(idx).ToString, vbTab, 1))
-            If I(lookfor) = I(fn) Then total = total + 1
+            hash = Trim(Get_Part(L1.Items(idx).ToString, vbTab, 1))
+            If I(lookfor) = I(hash) Then total = total + 1
         Next
-        s = total - 1
-        lCopiesFound.Text = total & " (" & s & " can be deleted.)"
+        lCopiesFound.Text = total & " (" & (total - 1) & " can be deleted.)"
 
     End Sub
 
