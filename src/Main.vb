@@ -1,7 +1,4 @@
 Imports System.IO
-Imports System.Drawing.Drawing2D
-Imports System.Runtime.InteropServices
-Imports System.Security.Cryptography
 
 
 Public Class Main
@@ -687,7 +684,7 @@ DONE:
         strmReader.Position = 0
         Dim hashBytes As Byte() = hash.ComputeHash(strmReader)
 
-        Dim hexadecimal_hash As Object = PrintByteArray(hashBytes)
+        Dim hexadecimal_hash As Object = ByteArrayToHex(hashBytes)
         strmReader.Close()
         Return hexadecimal_hash
     End Function
@@ -696,7 +693,7 @@ DONE:
     ''' <summary>
     ''' Two lower-case hex digits per byte, e.g. byte 10 becomes "0a".
     ''' </summary>
-    Function PrintByteArray(array() As Byte)
+    Function ByteArrayToHex(array() As Byte)
         Dim hex_value As String = ""
         Dim i As Integer
         For i = 0 To array.Length - 1
